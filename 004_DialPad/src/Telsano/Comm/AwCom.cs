@@ -1,3 +1,4 @@
+using System;
 using System.IO.Ports;
 
 namespace Telsano.Comm
@@ -43,5 +44,91 @@ namespace Telsano.Comm
         Eight=8,
     }
     #endregion
+
+    /// <summary>
+    /// The modem's serial port "COM" + PortNumber, at 9600 baud, 8 data bits, no parity, one
+    /// stop bit and no handshake.
+    /// </summary>
+    public class AwCommLE
+    {
+        // Port number
+        private int _portNumber;
+
+        // Serial port, null until opened
+        private SerialPort _port = null;
+
+        // Line settings
+        private AwDataBits _dataBits = AwDataBits.Eight;
+        private AwParity _parity = AwParity.None;
+        private AwStopBits _stopBits = AwStopBits.One;
+        private AwHandshake _handshake = AwHandshake.None;
+
+        /// <summary>
+        /// Port number; 3 names the port "COM3".
+        /// </summary>
+        public int PortNumber
+        {
+            get { return this._portNumber; }
+            set { this._portNumber = value; }
+        }
+
+        /// <summary>
+        /// Open the port.
+        /// </summary>
+        /// <returns>false when the port cannot be opened</returns>
+        public bool OpenPort()
+        {
+            try {
+                SerialPort port = new SerialPort("COM" + this._portNumber.ToString(), 9600);
+                port.DataBits = (int)this._dataBits;
+                port.Parity = (Parity)this._parity;
+                port.StopBits = (StopBits)Enum.Parse(typeof(StopBits), this._stopBits.ToString());
+                port.Handshake = (Handshake)this._handshake;
+                port.Open();
+                this._port = port;
+                return true;
+            }
+            catch {
+                return false;
+            }
+        }
+
+        /// <summary>
+        /// Close the port, if open.
+        /// </summary>
+        public void ClosePort()
+        {
+            if (this._port != null)
+                this._port.Close();
+            this._port = null;
+        }
+
+        /// <summary>
+        /// Throw away what was received.
+        /// </summary>
+        public void ClearReadBuffer()
+        {
+            this._port.DiscardInBuffer();
+        }
+
+        /// <summary>
+        /// Send the text as it is, if the port is open.
+        /// </summary>
+        /// <param name="text">Text</param>
+        public void WriteText(string text)
+        {
+            if (this._port != null)
+                this._port.Write(text);
+        }
+
+        /// <summary>
+        /// Read what has been received so far.
+        /// </summary>
+        /// <returns>Received text, "" when nothing</returns>
+        public string ReadText()
+        {
+            return this._port.ReadExisting();
+        }
+    }
 
 }
