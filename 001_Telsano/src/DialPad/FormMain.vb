@@ -368,9 +368,9 @@ Public Class FormMain
         ' シグナルタイプ
         value = _ini.GetValue(Me.Name, "SignalType", "0")
         If (value = "0") Then
-            radioTone.Enabled = True
+            radioTone.Checked = True
         Else
-            radioPulse.Enabled = True
+            radioPulse.Checked = True
         End If
 
         ' -----
@@ -444,7 +444,7 @@ Public Class FormMain
         _fs.SaveLocation(Me)
         _comm.ClosePort()
 
-        If (radioPulse.Checked = True) Then
+        If (radioTone.Checked = True) Then
             _ini.WriteValue(Me.Name, "SignalType", "0")
         Else
             _ini.WriteValue(Me.Name, "SignalType", "1")

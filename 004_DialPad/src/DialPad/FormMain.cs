@@ -356,7 +356,7 @@ namespace DialPad
 
 			// Create a log file
 			if (!File.Exists(this._logPath))
-				File.Create(this._logPath);
+				File.Create(this._logPath).Close();
 			GC.Collect();
 
 			// Restore the location of this form
@@ -486,9 +486,9 @@ namespace DialPad
 			// SineType
 			string strSignalType = this._ini.GetValue(this.Name, "SignalType", "0");
 			if (strSignalType == "0")
-				this.radioTone.Enabled = true;
+				this.radioTone.Checked = true;
 			else
-				this.radioPulse.Enabled = true;
+				this.radioPulse.Checked = true;
 
 			// Port
 			this.comboPort.Items.Clear();
@@ -561,7 +561,7 @@ namespace DialPad
 			this._comm.ClosePort();
 
 			// Save the values
-			if (this.radioPulse.Checked)
+			if (this.radioTone.Checked)
 				this._ini.WriteValue(this.Name, "SignalType", "0");
 			else
 				this._ini.WriteValue(this.Name, "SignalType", "1");
@@ -612,7 +612,7 @@ namespace DialPad
 		{
 			// Create a log file
 			if (!File.Exists(this._logPath))
-				File.Create(this._logPath);
+				File.Create(this._logPath).Close();
 			GC.Collect();
 
 			// Open log
@@ -635,7 +635,7 @@ namespace DialPad
 
 				// Create a log file
 				if (!File.Exists(this._logPath))
-					File.Create(this._logPath);
+					File.Create(this._logPath).Close();
 				GC.Collect();
 			}
 		}
