@@ -27,6 +27,8 @@ Namespace Telsano.Utility
             Dim left As Integer
             Dim top As Integer
             If Integer.TryParse(ini.GetValue(form.Name, "Left", ""), left) AndAlso Integer.TryParse(ini.GetValue(form.Name, "Top", ""), top) Then
+                ' Manual, so that the start position does not centre the form again after Load.
+                form.StartPosition = FormStartPosition.Manual
                 form.Location = New Point(left, top)
             End If
 

@@ -30,8 +30,11 @@ namespace Telsano.Utility
 			AwIni ini = new AwIni();
 			int left;
 			int top;
-			if (Int32.TryParse(ini.GetValue(form.Name, "Left", ""), out left) && Int32.TryParse(ini.GetValue(form.Name, "Top", ""), out top))
+			if (Int32.TryParse(ini.GetValue(form.Name, "Left", ""), out left) && Int32.TryParse(ini.GetValue(form.Name, "Top", ""), out top)) {
+				// Manual, so that the start position does not centre the form again after Load.
+				form.StartPosition = FormStartPosition.Manual;
 				form.Location = new Point(left, top);
+			}
 		}
 	}
 }
