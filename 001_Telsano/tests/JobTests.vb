@@ -41,8 +41,7 @@ Public Class JobTests
         Using s As New Session(True)
             s.Open()
             s.Connect()
-            Dim prefix As String = s.GetMember(Of String)("_parameterTP")
-            Assert.Equal(New String() {"ATV1Q0", "ATD" + prefix + ";"}, s.Modem.Commands(2))
+            Assert.Equal(New String() {"ATV1Q0", "ATDPT;"}, s.Modem.Commands(2))
             Assert.All(s.GetMember(Of Button())("_buttonNumber"), Sub(b) Assert.True(b.Enabled))
             Assert.All(s.GetMember(Of Button())("_buttonSend").Skip(1), Sub(b) Assert.True(b.Enabled))
         End Using
@@ -80,11 +79,14 @@ Public Class JobTests
     Public Sub ToneAndPulse_WithModeGiveTheDialPrefix()
 
         Using s As New Session(True)
+            File.WriteAllLines(Session.SettingsPath, New String() {"[FormMain]", "SignalType=1", "ModeIndex=0"})
             s.Open()
             s.Connect()
+            Assert.Equal("ATDTP;", s.Modem.Commands(2).Last())
             Dim mode As ComboBox = s.GetMember(Of ComboBox)("comboMode")
             Dim count As Integer = 2
-            For Each stepValues As String() In {New String() {"0", "radioPulse", "TP"}, New String() {"0", "radioTone", "PT"}, New String() {"1", "radioPulse", "P"}, New String() {"1", "radioTone", "T"}}
+            ' A mode change alone, and a Tone/Pulse change alone, each give the new prefix.
+            For Each stepValues As String() In {New String() {"1", "radioPulse", "P"}, New String() {"1", "radioTone", "T"}, New String() {"0", "radioTone", "PT"}, New String() {"0", "radioPulse", "TP"}}
                 mode.SelectedIndex = Integer.Parse(stepValues(0))
                 s.GetMember(Of RadioButton)(stepValues(1)).PerformClick()
                 s.GetMember(Of Button)("buttonNumber1").PerformClick()

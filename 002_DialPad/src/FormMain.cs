@@ -665,10 +665,10 @@ namespace DialPad
 
         #region " Event - Radio "
         /// <summary>
-        /// Wired only to radioTone, but it runs on both check and uncheck, so it also covers Pulse.
+        /// Wired to radioTone, which raises it on both check and uncheck, so it also covers Pulse,
+        /// and to comboMode, so a mode change, the restored one included, takes effect at once.
         /// Tone gives "PT" for mode index 0 and "T" otherwise; Pulse gives "TP" and "P". This is
-        /// the only place _parameterTP is set, so a comboMode change alone takes effect at the next
-        /// Tone/Pulse change.
+        /// the only place _parameterTP is set.
         /// </summary>
         private void radioTone_CheckedChanged(object sender, EventArgs e)
             {
@@ -1559,6 +1559,7 @@ namespace DialPad
             this.comboMode.Name = "comboMode";
             this.comboMode.Size = new System.Drawing.Size(70, 20);
             this.comboMode.TabIndex = 3;
+            this.comboMode.SelectedIndexChanged += new System.EventHandler(this.radioTone_CheckedChanged);
             // 
             // label3
             // 

@@ -83,6 +83,7 @@ namespace DialPad
 			this.menuHelpWebsite.Click += new System.EventHandler(this.menuHelpWebsite_Click);
 			this.menuHelpAbout.Click += new System.EventHandler(this.menuHelpAbout_Click);
 			this.radioTone.CheckedChanged += new System.EventHandler(this.radioTone_CheckedChanged);
+			this.comboMode.SelectedIndexChanged += new System.EventHandler(this.radioTone_CheckedChanged);
 			this.radioConnectOpen.CheckedChanged += new System.EventHandler(this.radioConnectOpen_CheckedChanged);
 			this.buttonNumber4.Click += new System.EventHandler(this.buttonNumber_Click);
 			this.buttonNumber1.Click += new System.EventHandler(this.buttonNumber_Click);

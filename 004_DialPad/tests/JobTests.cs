@@ -40,8 +40,7 @@ namespace DialPad.Tests
 			using (Session s = new Session(true)) {
 				s.Open();
 				s.Connect();
-				string prefix = s.Get<string>("_parameterTP");
-				Assert.Equal(new[] { "ATV1Q0", "ATD" + prefix + ";" }, s.Modem.Commands(2));
+				Assert.Equal(new[] { "ATV1Q0", "ATDPT;" }, s.Modem.Commands(2));
 				Assert.All(s.Get<Button[]>("_buttonNumber"), b => Assert.True(b.Enabled));
 				Assert.All(s.Get<Button[]>("_buttonSend").Skip(1), b => Assert.True(b.Enabled));
 			}
@@ -76,11 +75,14 @@ namespace DialPad.Tests
 		public void ToneAndPulse_WithModeGiveTheDialPrefix()
 		{
 			using (Session s = new Session(true)) {
+				File.WriteAllLines(Session.SettingsPath, new[] { "[FormMain]", "SignalType=1", "ModeIndex=0" });
 				s.Open();
 				s.Connect();
+				Assert.Equal("ATDTP;", s.Modem.Commands(2).Last());
 				ComboBox mode = s.Get<ComboBox>("comboMode");
 				int count = 2;
-				foreach (string[] step in new[] { new[] { "0", "radioPulse", "TP" }, new[] { "0", "radioTone", "PT" }, new[] { "1", "radioPulse", "P" }, new[] { "1", "radioTone", "T" } }) {
+				// A mode change alone, and a Tone/Pulse change alone, each give the new prefix.
+				foreach (string[] step in new[] { new[] { "1", "radioPulse", "P" }, new[] { "1", "radioTone", "T" }, new[] { "0", "radioTone", "PT" }, new[] { "0", "radioPulse", "TP" } }) {
 					mode.SelectedIndex = int.Parse(step[0]);
 					s.Get<RadioButton>(step[1]).PerformClick();
 					s.Get<Button>("buttonNumber1").PerformClick();

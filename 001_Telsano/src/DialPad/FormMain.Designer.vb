@@ -59,7 +59,7 @@ Partial Class FormMain
     Private panel2 As System.Windows.Forms.Panel
     Private label3 As System.Windows.Forms.Label
     Private label7 As System.Windows.Forms.Label
-    Private comboMode As System.Windows.Forms.ComboBox
+    Private WithEvents comboMode As System.Windows.Forms.ComboBox
     Private menuFile As System.Windows.Forms.MenuItem
     Private menuHelp As System.Windows.Forms.MenuItem
     Private panelContents1 As System.Windows.Forms.Panel

@@ -679,7 +679,7 @@ Public Class FormMain
 
     End Sub
     ' -------------------------------------------------------------------------
-    Private Sub radioTone_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioTone.CheckedChanged
+    Private Sub radioTone_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioTone.CheckedChanged, comboMode.SelectedIndexChanged
 
         Dim returnValue As Boolean = True
         textDummy.Focus()

@@ -1734,6 +1734,7 @@ namespace DialPad
 			this.comboMode.Name = "comboMode";
 			this.comboMode.Size = new System.Drawing.Size(70, 20);
 			this.comboMode.TabIndex = 3;
+			this.comboMode.SelectedIndexChanged += new System.EventHandler(this.radioTone_CheckedChanged);
 			// 
 			// label3
 			// 
