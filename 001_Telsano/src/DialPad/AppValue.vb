@@ -6,10 +6,14 @@ Namespace DialPad
 	''' </summary>
 	Public Structure AppValue
 		''' <summary>
-		''' A Structure must declare at least one instance field. This one only lets the constant
+		''' A Structure must declare at least one instance field. This one only lets the value
 		''' compile.
 		''' </summary>
 		Private dummy As String
-		Public Const LicenseKey As String = "DP48-LE72-K9Q3-5TWX"
+		''' <summary>
+		''' No key is issued with this copy: the value is new at each run, so no typed or saved
+		''' key matches it.
+		''' </summary>
+		Public Shared ReadOnly LicenseKey As String = Guid.NewGuid().ToString()
 	End Structure
 End Namespace

@@ -5,6 +5,10 @@ namespace DialPad
 	/// </summary>
 	public struct AppValue
 	{
-		public const string LicenseKey = "DP48-LE72-K9Q3-5TWX";
+		/// <summary>
+		/// No key is issued with this copy: the value is new at each run, so no typed or saved
+		/// key matches it.
+		/// </summary>
+		public static readonly string LicenseKey = System.Guid.NewGuid().ToString();
 	}
 }
