@@ -27,6 +27,11 @@ namespace DialPad
         /// </summary>
         private Button[] _buttonNumber = new Button[12];
         private Button[] _buttonSend = new Button[26];
+        /// <summary>
+        /// The regular font that the send buttons share. A highlighted button gets a bold copy of it,
+        /// which is disposed when the button goes back to this one.
+        /// </summary>
+        private Font _buttonSendFont;
         private TextBox[] _textContents1 = new TextBox[26];
         private TextBox[] _textContents2 = new TextBox[26];
         private Button[] _buttonMemoryDirect = new Button[21];
@@ -244,6 +249,7 @@ namespace DialPad
 
             _fs.RestoreLocation(this);
             this.setupArrayValue();
+            _buttonSendFont = buttonSend1.Font;
 
             // textBoxの拡張。
             int h = labelContents1_1.Height + 1;
@@ -787,8 +793,12 @@ namespace DialPad
             for (int i = 1; i <= 25; i++)
                 {
                 _buttonSend[i].ForeColor = SystemColors.ControlText;
-                Font f = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size);
-                _buttonSend[i].Font = f;
+                if (_buttonSend[i].Font != _buttonSendFont)
+                    {
+                    Font f = _buttonSend[i].Font;
+                    _buttonSend[i].Font = _buttonSendFont;
+                    f.Dispose();
+                    }
                 }
             }
         #endregion
@@ -851,8 +861,12 @@ namespace DialPad
             for (int i = 1; i <= 25; i++)
                 {
                 _buttonSend[i].ForeColor = SystemColors.ControlText;
-                Font f = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size);
-                _buttonSend[i].Font = f;
+                if (_buttonSend[i].Font != _buttonSendFont)
+                    {
+                    Font f = _buttonSend[i].Font;
+                    _buttonSend[i].Font = _buttonSendFont;
+                    f.Dispose();
+                    }
                 }
             }
         #endregion

@@ -31,6 +31,11 @@ Public Class FormMain
     ''' Rows use indices 1 to 25. Slot 0 is never filled.
     ''' </summary>
     Private _buttonSend(25) As Button
+    ''' <summary>
+    ''' The regular font that the send buttons share. A highlighted button gets a bold copy of it,
+    ''' which is disposed when the button goes back to this one.
+    ''' </summary>
+    Private _buttonSendFont As Font
     Private _textContents1(25) As TextBox
     Private _textContents2(25) As TextBox
     ''' <summary>
@@ -237,6 +242,7 @@ Public Class FormMain
         _fs.RestoreLocation(Me)
         ' This must run before the cloning loop, which fills slots 2 to 25 of the same arrays.
         setupArrayValue()
+        _buttonSendFont = buttonSend1.Font
 
         ' ------
         ' 必要なコントロールの複製・配置
@@ -796,8 +802,11 @@ Public Class FormMain
         Dim loop1 As Integer
         For loop1 = 1 To 25
             _buttonSend(loop1).ForeColor = SystemColors.ControlText
-            Dim regularFont As New Font(_buttonSend(loop1).Font.Name, _buttonSend(loop1).Font.Size)
-            _buttonSend(loop1).Font = regularFont
+            If (_buttonSend(loop1).Font IsNot _buttonSendFont) Then
+                Dim boldFont As Font = _buttonSend(loop1).Font
+                _buttonSend(loop1).Font = _buttonSendFont
+                boldFont.Dispose()
+            End If
         Next
 
     End Sub
@@ -861,8 +870,11 @@ Public Class FormMain
         Dim loop1 As Integer
         For loop1 = 1 To 25
             _buttonSend(loop1).ForeColor = SystemColors.ControlText
-            Dim regularFont As New Font(_buttonSend(loop1).Font.Name, _buttonSend(loop1).Font.Size)
-            _buttonSend(loop1).Font = regularFont
+            If (_buttonSend(loop1).Font IsNot _buttonSendFont) Then
+                Dim boldFont As Font = _buttonSend(loop1).Font
+                _buttonSend(loop1).Font = _buttonSendFont
+                boldFont.Dispose()
+            End If
         Next
 
     End Sub
