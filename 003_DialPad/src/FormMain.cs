@@ -26,6 +26,11 @@ namespace DialPad
 		/// is 26.
 		/// </summary>
 		Button[] _buttonSend = new Button[26];
+		/// <summary>
+		/// The regular font that the send buttons share. A highlighted button gets a bold copy of it,
+		/// which is disposed when the button goes back to this one.
+		/// </summary>
+		Font _buttonSendFont;
 		TextBox[] _textContents1 = new TextBox[26];
 		TextBox[] _textContents2 = new TextBox[26];
 		/// <summary>
@@ -231,6 +236,7 @@ namespace DialPad
 
 			_fs.RestoreLocation(this);
 			setupArrayValue();
+			_buttonSendFont = buttonSend1.Font;
 
 			// Each new row sits one label height plus 1 below the last. With the 19-pixel label
 			// this is 20. Row 2 labels go at 26+20=46 and its text boxes 4 pixels lower, at 50.
@@ -757,8 +763,12 @@ namespace DialPad
 			for (int i = 1; i <= 25; i++)
 			{
 				_buttonSend[i].ForeColor = SystemColors.ControlText;
-				tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size);
-				_buttonSend[i].Font = tmpFont;
+				if (_buttonSend[i].Font != _buttonSendFont)
+				{
+					tmpFont = _buttonSend[i].Font;
+					_buttonSend[i].Font = _buttonSendFont;
+					tmpFont.Dispose();
+				}
 			}
 		}
 
@@ -823,8 +833,12 @@ namespace DialPad
 			for (int i = 1; i <= 25; i++)
 			{
 				_buttonSend[i].ForeColor = SystemColors.ControlText;
-				tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size);
-				_buttonSend[i].Font = tmpFont;
+				if (_buttonSend[i].Font != _buttonSendFont)
+				{
+					tmpFont = _buttonSend[i].Font;
+					_buttonSend[i].Font = _buttonSendFont;
+					tmpFont.Dispose();
+				}
 			}
 		}
 	}

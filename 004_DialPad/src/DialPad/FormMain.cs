@@ -84,6 +84,9 @@ namespace DialPad
 		// Buttons
 		private Button[] _buttonNumber		= new Button[12];
 		private Button[] _buttonSend		= new Button[26];
+		// The regular font that the send buttons share. A highlighted button gets a bold copy of it,
+		// which is disposed when the button goes back to this one.
+		private Font _buttonSendFont;
 
 		// Text boxes
 		private TextBox[] _textContents1	= new TextBox[26];
@@ -364,6 +367,7 @@ namespace DialPad
 
 			// Setup for array value
 			this.setupArrayValue();
+			this._buttonSendFont = this.buttonSend1.Font;
 
 			// Setup for panel contents
 			int txtHeight = this.labelContents1_1.Height + 1;
@@ -937,8 +941,11 @@ namespace DialPad
 		{
 			for (int line = 1; line <= 25; line++) {
 				this._buttonSend[line].ForeColor = SystemColors.ControlText;
-				Font fnt = new Font(this._buttonSend[line].Font.Name, this._buttonSend[line].Font.Size);
-				this._buttonSend[line].Font = fnt;
+				if (this._buttonSend[line].Font != this._buttonSendFont) {
+					Font fnt = this._buttonSend[line].Font;
+					this._buttonSend[line].Font = this._buttonSendFont;
+					fnt.Dispose();
+				}
 			}
 		}
 
@@ -1016,8 +1023,11 @@ namespace DialPad
 		{
 			for (int line = 1; line <= 25; line++) {
 				this._buttonSend[line].ForeColor = SystemColors.ControlText;
-				Font fnt = new Font(this._buttonSend[line].Font.Name, this._buttonSend[line].Font.Size);
-				this._buttonSend[line].Font = fnt;
+				if (this._buttonSend[line].Font != this._buttonSendFont) {
+					Font fnt = this._buttonSend[line].Font;
+					this._buttonSend[line].Font = this._buttonSendFont;
+					fnt.Dispose();
+				}
 			}
 		}
 
