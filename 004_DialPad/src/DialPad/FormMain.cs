@@ -307,19 +307,19 @@ namespace DialPad
 		{
 			// Encoding.Default is the system ANSI code page, so the log is written in that code
 			// page.
-			System.Text.Encoding encord = System.Text.Encoding.Default;
+			System.Text.Encoding encoding = System.Text.Encoding.Default;
 
 			// Stream writer
 			StreamWriter wr = null;
 
 			try {
-				// Open stram writer (AppendMode)
-				wr = new StreamWriter(this._logPath, true, encord);
+				// Open stream writer (AppendMode)
+				wr = new StreamWriter(this._logPath, true, encoding);
 
 				// Write logText
 				wr.WriteLine(logText);
 
-				// Close stram writer
+				// Close stream writer
 				wr.Close();
 			}
 			catch {
@@ -487,7 +487,7 @@ namespace DialPad
 				btnLeft += 34;
 			}
 
-			// SineType
+			// Signal type
 			string strSignalType = this._ini.GetValue(this.Name, "SignalType", "0");
 			if (strSignalType == "0")
 				this.radioTone.Checked = true;
@@ -924,7 +924,7 @@ namespace DialPad
 		{
 			for (int line = 1; line <= 25; line++) {
 				// Highlights the send button in the same row as the focused memo or number box.
-				if (((TextBox)sender) == this._textContents1[line] || ((TextBox)sender) == this._textContents2[line]) {
+				if (sender == this._textContents1[line] || sender == this._textContents2[line]) {
 					this._buttonSend[line].ForeColor = Color.Red;
 					Font fnt = new Font(this._buttonSend[line].Font.Name, this._buttonSend[line].Font.Size, FontStyle.Bold);
 					this._buttonSend[line].Font = fnt;
@@ -957,7 +957,7 @@ namespace DialPad
 		private void buttonSend_Enter(object sender, System.EventArgs e)
 		{
 			for (int line = 1; line <= 25; line++) {
-				if (((Button)sender) == this._buttonSend[line]) {
+				if (sender == this._buttonSend[line]) {
 					this._buttonSend[line].ForeColor = Color.Red;
 					Font fnt = new Font(this._buttonSend[line].Font.Name, this._buttonSend[line].Font.Size, FontStyle.Bold);
 					this._buttonSend[line].Font = fnt;
@@ -983,7 +983,7 @@ namespace DialPad
 
 			// Get line
 			for (int line = 1; line <= 25; line++) {
-				if (((Button)sender) == this._buttonSend[line]) {
+				if (button == this._buttonSend[line]) {
 					btnIdx = line;
 					break;
 				}
