@@ -100,8 +100,8 @@ namespace DialPad
             comboMemory.Items.Clear();
             for (int i = 1; i <= 100; i++)
                 {
-                string section = "Memory_" + i.ToString("000");
-                string memoryValue = _ini.GetValue(this.Name, section, "");
+                string key = "Memory_" + i.ToString("000");
+                string memoryValue = _ini.GetValue(this.Name, key, "");
                 comboMemory.Items.Add("[" + i.ToString("000") + "] " + memoryValue);
                 }
             comboMemory.EndUpdate();
@@ -191,9 +191,6 @@ namespace DialPad
         private void appendLog(string logText)
             {
             // 半角のみであれば、以下のとおり出力できる。
-            Encoding sJis = Encoding.Default;
-            byte[] bytes = sJis.GetBytes(logText);
-
             StreamWriter sw = null;
             // Any write failure is swallowed, so a log that cannot be written never stops dialing.
             // The file is written in Encoding.Default, the system ANSI code page.
@@ -271,14 +268,14 @@ namespace DialPad
                 _textContents1[i].Enter += new EventHandler(this.textContents_Enter);
                 _textContents1[i].Leave += new EventHandler(this.textContents_Leave);
 
-                Label text1 = new Label();
-                text1.Name = "labelContents1" + i.ToString();
-                text1.BackColor = labelContents1_1.BackColor;
-                text1.Anchor = labelContents1_1.Anchor;
-                text1.Size = labelContents1_1.Size;
-                text1.Left = labelContents1_1.Left;
-                text1.Top = top;
-                this.panelContents1.Controls.Add(text1);
+                Label label = new Label();
+                label.Name = "labelContents1" + i.ToString();
+                label.BackColor = labelContents1_1.BackColor;
+                label.Anchor = labelContents1_1.Anchor;
+                label.Size = labelContents1_1.Size;
+                label.Left = labelContents1_1.Left;
+                label.Top = top;
+                this.panelContents1.Controls.Add(label);
 
                 // Data
                 text = new TextBox();
@@ -295,14 +292,14 @@ namespace DialPad
                 _textContents2[i].Enter += new EventHandler(this.textContents_Enter);
                 _textContents2[i].Leave += new EventHandler(this.textContents_Leave);
 
-                text1 = new Label();
-                text1.Name = "labelContents2" + i.ToString();
-                text1.BackColor = labelContents2_1.BackColor;
-                text1.Anchor = labelContents2_1.Anchor;
-                text1.Size = labelContents2_1.Size;
-                text1.Left = labelContents2_1.Left;
-                text1.Top = top;
-                this.panelContents2.Controls.Add(text1);
+                label = new Label();
+                label.Name = "labelContents2" + i.ToString();
+                label.BackColor = labelContents2_1.BackColor;
+                label.Anchor = labelContents2_1.Anchor;
+                label.Size = labelContents2_1.Size;
+                label.Left = labelContents2_1.Left;
+                label.Top = top;
+                this.panelContents2.Controls.Add(label);
 
                 Button b = new Button();
                 b.Name = "buttonSend" + i.ToString();
@@ -322,15 +319,15 @@ namespace DialPad
                 _buttonSend[i].Enter += new EventHandler(this.buttonSend_Enter);
                 _buttonSend[i].Click += new EventHandler(this.buttonSend_Click);
 
-                text1 = new Label();
-                text1.Name = "labelSend" + i.ToString();
-                text1.BackColor = labelSend1.BackColor;
-                text1.Anchor = labelSend1.Anchor;
-                text1.Size = labelSend1.Size;
-                text1.Left = labelSend1.Left;
-                text1.Top = top;
-                text1.Cursor = labelSend1.Cursor;
-                this.panelContents2.Controls.Add(text1);
+                label = new Label();
+                label.Name = "labelSend" + i.ToString();
+                label.BackColor = labelSend1.BackColor;
+                label.Anchor = labelSend1.Anchor;
+                label.Size = labelSend1.Size;
+                label.Left = labelSend1.Left;
+                label.Top = top;
+                label.Cursor = labelSend1.Cursor;
+                this.panelContents2.Controls.Add(label);
 
                 top = top + h;
                 }
@@ -361,8 +358,8 @@ namespace DialPad
                 }
 
             // パルスまたはトーンの選択。
-            string serialPort = _ini.GetValue(this.Name, "SignalType", "0");
-            if (serialPort == "0")
+            string value = _ini.GetValue(this.Name, "SignalType", "0");
+            if (value == "0")
                 {
                 radioTone.Checked = true;
                 }
@@ -389,41 +386,41 @@ namespace DialPad
 
             // PortIndex is the list position, not the COM number. An out-of-range or unparsable
             // value throws, the exception is ignored, and "----" stays selected.
-            serialPort = _ini.GetValue(this.Name, "PortIndex", "0");
+            value = _ini.GetValue(this.Name, "PortIndex", "0");
             try
                 {
-                comboPort.SelectedIndex = int.Parse(serialPort);
+                comboPort.SelectedIndex = int.Parse(value);
                 }
             catch
                 {
                 }
 
-            serialPort = _ini.GetValue(this.Name, "ModeIndex", "0");
+            value = _ini.GetValue(this.Name, "ModeIndex", "0");
             try
                 {
-                comboMode.SelectedIndex = int.Parse(serialPort);
+                comboMode.SelectedIndex = int.Parse(value);
                 }
             catch
                 {
                 }
 
             setupComboMemory();
-            serialPort = _ini.GetValue(this.Name, "MemoryIndex", "0");
+            value = _ini.GetValue(this.Name, "MemoryIndex", "0");
             try
                 {
                 // Setting the index raises comboMemory_SelectedIndexChanged, which loads that page
                 // and sets _oldMemoryNum.
-                comboMemory.SelectedIndex = int.Parse(serialPort);
+                comboMemory.SelectedIndex = int.Parse(value);
                 }
             catch
                 {
                 }
 
             // MEMO/Dataの境界。
-            serialPort = _ini.GetValue(this.Name, "SplitPosition", "150");
+            value = _ini.GetValue(this.Name, "SplitPosition", "150");
             try
                 {
-                splitterContents.SplitPosition = int.Parse(serialPort);
+                splitterContents.SplitPosition = int.Parse(value);
                 }
             catch
                 {
@@ -748,10 +745,10 @@ namespace DialPad
         private void textMemoryEdit_Leave(object sender, EventArgs e)
             {
             int i = comboMemory.SelectedIndex + 1;
-            string section = "Memory_" + i.ToString("000");
+            string key = "Memory_" + i.ToString("000");
             // Page names live in the main settings under "Memory_001" through "Memory_100".
             // setupComboMemory reads them back.
-            _ini.WriteValue(this.Name, section, textMemoryEdit.Text);
+            _ini.WriteValue(this.Name, key, textMemoryEdit.Text);
 
             // Rebuilding the items clears the selection, so the index is kept and put back.
             int inum = comboMemory.SelectedIndex;
@@ -779,7 +776,7 @@ namespace DialPad
             for (int i = 1; i <= 25; i++)
                 {
                 // Highlights the send button of the row whose memo or data box got focus.
-                if ((((TextBox)sender) == _textContents1[i]) || (((TextBox)sender) == _textContents2[i]))
+                if ((sender == _textContents1[i]) || (sender == _textContents2[i]))
                     {
                     _buttonSend[i].ForeColor = Color.Red;
                     Font f = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, System.Drawing.FontStyle.Bold);
@@ -808,7 +805,7 @@ namespace DialPad
             {
             for (int i = 1; i <= 25; i++)
                 {
-                if ((Button)sender == (_buttonSend[i]))
+                if (sender == _buttonSend[i])
                     {
                     _buttonSend[i].ForeColor = Color.Red;
                     Font f = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, System.Drawing.FontStyle.Bold);
@@ -829,7 +826,7 @@ namespace DialPad
             // Finds the row by reference to the clicked button. inum stays 1 if none matches.
             for (int i = 1; i <= 25; i++)
                 {
-                if ((Button)sender == (_buttonSend[i]))
+                if (sender == _buttonSend[i])
                     {
                     inum = i;
                     break;// ↑のForループを抜ける。
