@@ -627,9 +627,8 @@ namespace DialPad
 				_comm.WriteText("ATD" + _parameterTP + tmpButton.Tag.ToString() + ";\r");
 			}
 
-			FormMain fm = this;
 			// The Tag holds the key's dial character, which is set in the designer.
-			fm.appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + tmpButton.Tag.ToString());
+			appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + tmpButton.Tag.ToString());
 		}
 
 		private void comboPort_SelectedIndexChanged(object sender, EventArgs e)
@@ -748,7 +747,7 @@ namespace DialPad
 			{
 				// Highlights only the Send button on the same row as the text box that gained
 				// focus.
-				if (sender == (TextBox)_textContents1[i] || sender == (TextBox)_textContents2[i])
+				if (sender == _textContents1[i] || sender == _textContents2[i])
 				{
 					_buttonSend[i].ForeColor = Color.Red;
 					tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
@@ -777,7 +776,7 @@ namespace DialPad
 			Font tmpFont;
 			for (int i = 1; i <= 25; i++)
 			{
-				if (sender == (Button)_buttonSend[i])
+				if (sender == _buttonSend[i])
 				{
 					_buttonSend[i].ForeColor = Color.Red;
 					tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
@@ -796,7 +795,7 @@ namespace DialPad
 			// Find which button matches
 			for (int i = 1; i <= 25; i++)
 			{
-				if (sender == (Button)_buttonSend[i])
+				if (sender == _buttonSend[i])
 				{
 					lineIndex = i;
 					break;
@@ -812,10 +811,9 @@ namespace DialPad
 				_comm.WriteText("ATD" + _parameterTP + sendText + ";\r");
 			}
 
-			FormMain fm = this;
 			// Log lines hold the local time and the dialed digits. The line is written even when
 			// the port is closed.
-			fm.appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + sendText);
+			appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + sendText);
 		}
 
 		private void buttonMemoryDirect_Click(object sender, EventArgs e)
