@@ -185,8 +185,6 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub appendLog(ByVal logText As String)
 
-        Dim byteLog() As Byte
-        byteLog = System.Text.Encoding.Default.GetBytes(logText)
         Dim sw As System.IO.StreamWriter = Nothing
         Try
             ' Opens in append mode. Any write error is swallowed, so logging can never stop a
@@ -209,7 +207,6 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim returnValue As Boolean = True
         Dim value As String
         Dim loop1 As Integer
         value = _ini.GetValue(Me.Name, "LicenseKey", "")
@@ -299,14 +296,14 @@ Public Class FormMain
 
             ' -------------
             ' 項目（２段目）用ラベル
-            Dim labelContents As New Label()
-            labelContents.Name = "labelContents2" + loop1.ToString()
-            labelContents.BackColor = labelContents2_1.BackColor
-            labelContents.Anchor = labelContents2_1.Anchor
-            labelContents.Size = labelContents2_1.Size
-            labelContents.Left = labelContents2_1.Left
-            labelContents.Top = top
-            panelContents2.Controls.Add(labelContents)
+            Dim labelContents2 As New Label()
+            labelContents2.Name = "labelContents2" + loop1.ToString()
+            labelContents2.BackColor = labelContents2_1.BackColor
+            labelContents2.Anchor = labelContents2_1.Anchor
+            labelContents2.Size = labelContents2_1.Size
+            labelContents2.Left = labelContents2_1.Left
+            labelContents2.Top = top
+            panelContents2.Controls.Add(labelContents2)
 
             ' -------------
             ' 送信ボタン
@@ -442,7 +439,6 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub FormMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
-        Dim returnValue As Boolean = True
         ' After the licence dialog is cancelled, the form closes without saving its location,
         ' settings or page text.
         If (_directCloseRequested = True) Then Return
@@ -656,7 +652,6 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub buttonNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonNumber0.Click, buttonNumber1.Click, buttonNumber2.Click, buttonNumber3.Click, buttonNumber4.Click, buttonNumber5.Click, buttonNumber6.Click, buttonNumber7.Click, buttonNumber8.Click, buttonNumber9.Click, buttonAsterisk.Click, buttonSharp.Click
 
-        Dim returnValue As Boolean = True
         textDummy.Focus()
         Dim button As Button = DirectCast(sender, Button)
         button.Update()
@@ -687,7 +682,6 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub radioTone_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioTone.CheckedChanged, comboMode.SelectedIndexChanged
 
-        Dim returnValue As Boolean = True
         textDummy.Focus()
         If (radioTone.Checked = True) Then
             ' Mode index 0 uses the two-letter form and index 1 the single letter. The value goes
@@ -788,7 +782,7 @@ Public Class FormMain
         Dim loop1 As Integer
         For loop1 = 1 To 25
             ' A box in either column highlights the send button of its own row.
-            If ((CType(sender, TextBox) Is _textContents1(loop1)) OrElse (CType(sender, TextBox) Is _textContents2(loop1))) Then
+            If ((sender Is _textContents1(loop1)) OrElse (sender Is _textContents2(loop1))) Then
                 _buttonSend(loop1).ForeColor = Color.Red
                 Dim boldFont As New Font(_buttonSend(loop1).Font.Name, _buttonSend(loop1).Font.Size, FontStyle.Bold)
                 _buttonSend(loop1).Font = boldFont
@@ -815,7 +809,7 @@ Public Class FormMain
 
         Dim loop1 As Integer
         For loop1 = 1 To 25
-            If (CType(sender, Button) Is _buttonSend(loop1)) Then
+            If (sender Is _buttonSend(loop1)) Then
                 _buttonSend(loop1).ForeColor = Color.Red
                 Dim boldFont As New Font(_buttonSend(loop1).Font.Name, _buttonSend(loop1).Font.Size, FontStyle.Bold)
                 _buttonSend(loop1).Font = boldFont
@@ -835,7 +829,7 @@ Public Class FormMain
 
         For loop1 = 1 To 25
             ' If the sender is not one of the 25 send buttons, row 1 is used.
-            If (CType(sender, Button) Is _buttonSend(loop1)) Then
+            If (sender Is _buttonSend(loop1)) Then
                 index = loop1
                 Exit For
             End If
