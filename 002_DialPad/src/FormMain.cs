@@ -652,17 +652,17 @@ namespace DialPad
         #region " Event - ComboPort "
         private void comboPort_SelectedIndexChanged(object sender, EventArgs e)
             {
-            bool flag;
+            bool enabled;
             if (0 < comboPort.SelectedIndex)
                 {
-                flag = true;
+                enabled = true;
                 }
             else
                 {
-                flag = false;
+                enabled = false;
                 }
-            radioConnectOpen.Enabled = flag;
-            radioConnectClose.Enabled = flag;
+            radioConnectOpen.Enabled = enabled;
+            radioConnectClose.Enabled = enabled;
             }
         #endregion
 
@@ -751,9 +751,9 @@ namespace DialPad
             _ini.WriteValue(this.Name, key, textMemoryEdit.Text);
 
             // Rebuilding the items clears the selection, so the index is kept and put back.
-            int inum = comboMemory.SelectedIndex;
+            int index = comboMemory.SelectedIndex;
             setupComboMemory();
-            comboMemory.SelectedIndex = inum;
+            comboMemory.SelectedIndex = index;
 
             textMemoryEdit.Visible = false;
             }
@@ -817,28 +817,28 @@ namespace DialPad
         private void buttonSend_Click(object sender, EventArgs e)
             {
             Button btn = (Button)sender;
-            int inum = 1;
-            string line;
+            int lineIndex = 1;
+            string sendText;
 
             textDummy.Focus();
             btn.Update();
 
-            // Finds the row by reference to the clicked button. inum stays 1 if none matches.
+            // Finds the row by reference to the clicked button. lineIndex stays 1 if none matches.
             for (int i = 1; i <= 25; i++)
                 {
                 if (sender == _buttonSend[i])
                     {
-                    inum = i;
+                    lineIndex = i;
                     break;// ↑のForループを抜ける。
                     }
                 }
 
-            line = getDialText(_textContents2[inum].Text);
+            sendText = getDialText(_textContents2[lineIndex].Text);
             if (this.radioConnectOpen.Checked)
                 {
-                _comm.WriteText("ATD" + _parameterTP + line + ";\r");
+                _comm.WriteText("ATD" + _parameterTP + sendText + ";\r");
                 }
-            this.appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + line);
+            this.appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + sendText);
             }
         #endregion
 

@@ -633,18 +633,18 @@ namespace DialPad
 
 		private void comboPort_SelectedIndexChanged(object sender, EventArgs e)
 		{
-			bool flag;
+			bool enabled;
 			// Index 0 is the "----" placeholder, so connecting needs a real port selected.
 			if (0 < comboPort.SelectedIndex)
 			{
-				flag = true;
+				enabled = true;
 			}
 			else
 			{
-				flag = false;
+				enabled = false;
 			}
-			radioConnectOpen.Enabled = flag;
-			radioConnectClose.Enabled = flag;
+			radioConnectOpen.Enabled = enabled;
+			radioConnectClose.Enabled = enabled;
 		}
 
 		private void radioTone_CheckedChanged(object sender, EventArgs e)
