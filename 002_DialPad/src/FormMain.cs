@@ -744,8 +744,8 @@ namespace DialPad
 
         private void textMemoryEdit_Leave(object sender, EventArgs e)
             {
-            int i = comboMemory.SelectedIndex + 1;
-            string key = "Memory_" + i.ToString("000");
+            int page = comboMemory.SelectedIndex + 1;
+            string key = "Memory_" + page.ToString("000");
             // Page names live in the main settings under "Memory_001" through "Memory_100".
             // setupComboMemory reads them back.
             _ini.WriteValue(this.Name, key, textMemoryEdit.Text);
@@ -846,8 +846,8 @@ namespace DialPad
         private void buttonMemoryDirect_Click(object sender, EventArgs e)
             {
             Button b = (Button)sender;
-            int i = int.Parse(b.Text);
-            comboMemory.SelectedIndex = i - 1;
+            int page = int.Parse(b.Text);
+            comboMemory.SelectedIndex = page - 1;
             textDummy.Focus();
             }
         #endregion

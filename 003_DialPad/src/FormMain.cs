@@ -151,12 +151,12 @@ namespace DialPad
 		/// </summary>
 		private string getDialText(string srcText)
 		{
-			string s1 = "";
+			string chr = "";
 			StringBuilder sb = new StringBuilder();
 			for (int i = 0; i <= srcText.Length - 1; i++)
 			{
-				s1 = srcText.Substring(i, 1);
-				switch (s1)
+				chr = srcText.Substring(i, 1);
+				switch (chr)
 				{
 					case "1":
 					case "2":
@@ -170,7 +170,7 @@ namespace DialPad
 					case "0":
 					case "#":
 					case "*":
-						sb.Append(s1);
+						sb.Append(chr);
 						break;
 				}
 			}
@@ -719,8 +719,8 @@ namespace DialPad
 		private void textMemoryEdit_Leave(object sender, EventArgs e)
 		{
 			string iniKeyName;
-			int num = comboMemory.SelectedIndex + 1;
-			iniKeyName = "Memory_" + num.ToString("000");
+			int page = comboMemory.SelectedIndex + 1;
+			iniKeyName = "Memory_" + page.ToString("000");
 			_ini.WriteValue(this.Name, iniKeyName, textMemoryEdit.Text);
 			// Rebuilding the list resets the selection. Restoring it raises SelectedIndexChanged,
 			// which saves the current page and reloads the same one.
@@ -819,9 +819,9 @@ namespace DialPad
 		private void buttonMemoryDirect_Click(object sender, EventArgs e)
 		{
 			Button tmpButton = (Button)sender;
-			int num = int.Parse(tmpButton.Text);
+			int page = int.Parse(tmpButton.Text);
 
-			comboMemory.SelectedIndex = num - 1;
+			comboMemory.SelectedIndex = page - 1;
 			textDummy.Focus();
 		}
 

@@ -749,8 +749,8 @@ Public Class FormMain
 
         ' The name is saved for the currently selected page. The list is then rebuilt so the item
         ' shows the new text.
-        Dim num As Integer = comboMemory.SelectedIndex + 1
-        Dim key As String = "Memory_" + num.ToString("000")
+        Dim page As Integer = comboMemory.SelectedIndex + 1
+        Dim key As String = "Memory_" + page.ToString("000")
         _ini.WriteValue(Me.Name, key, textMemoryEdit.Text)
         Dim index As Integer = comboMemory.SelectedIndex
         setupComboMemory()
@@ -853,8 +853,8 @@ Public Class FormMain
         Dim button As Button = DirectCast(sender, Button)
         ' The button text must stay a plain page number, because it is parsed here. Button n
         ' selects list index n-1, which triggers the page switch.
-        Dim value As Integer = System.Int32.Parse(button.Text)
-        comboMemory.SelectedIndex = value - 1
+        Dim page As Integer = System.Int32.Parse(button.Text)
+        comboMemory.SelectedIndex = page - 1
         textDummy.Focus()
 
     End Sub

@@ -166,8 +166,8 @@ namespace DialPad
 
 			// Page files run from 001.ini to 100.ini under the Data folder; slot 0 of _dataPath
 			// stays unused so that a page number can index the array directly.
-			for (int line = 1; line <= 100; line++)
-				this._dataPath[line] = _dataFolderPath + "\\" + line.ToString("000") + ".ini";
+			for (int page = 1; page <= 100; page++)
+				this._dataPath[page] = _dataFolderPath + "\\" + page.ToString("000") + ".ini";
 		}
 
 		/// <summary>
@@ -180,10 +180,10 @@ namespace DialPad
 
 			// Each item starts with a six-character prefix such as "[007] ", which
 			// buttonMemoryEdit_Click strips with Substring(6); keep the two in step.
-			for (int line = 1; line <= 100; line++) {
-				string key = "Memory_" + line.ToString("000");
+			for (int page = 1; page <= 100; page++) {
+				string key = "Memory_" + page.ToString("000");
 				string val = this._ini.GetValue(this.Name, key, "");
-				this.comboMemory.Items.Add("[" + line.ToString("000") + "] " + val);
+				this.comboMemory.Items.Add("[" + page.ToString("000") + "] " + val);
 			}
 
 			this.comboMemory.EndUpdate();
@@ -208,8 +208,8 @@ namespace DialPad
 		/// </summary>
 		private void setupMemoryDirectButton()
 		{
-			for (int line = 1; line <= 20; line++)
-				this._buttonMemoryDirect[line].ForeColor = SystemColors.ControlText;
+			for (int page = 1; page <= 20; page++)
+				this._buttonMemoryDirect[page].ForeColor = SystemColors.ControlText;
 
 			// Only pages 1 to 20 have a direct button, so higher pages leave every button
 			// uncoloured.
@@ -467,13 +467,13 @@ namespace DialPad
 			int btnLeft;
 			// Direct buttons are 34 pixels apart; button 2 lands at 11 + 34 = 45.
 			btnLeft = this.buttonMemoryDirect1.Left + 34;
-			for (int line = 2; line <= 20; line++) {
+			for (int page = 2; page <= 20; page++) {
 				Button tmpBtn = new Button();
-				tmpBtn.Name = "buttonMemoryDirect" + line.ToString();
+				tmpBtn.Name = "buttonMemoryDirect" + page.ToString();
 				tmpBtn.BackColor = this.buttonMemoryDirect1.BackColor;
 				tmpBtn.Font = this.buttonMemoryDirect1.Font;
 				// The page number is kept in Text and parsed back by buttonMemoryDirect_Click.
-				tmpBtn.Text = line.ToString();
+				tmpBtn.Text = page.ToString();
 				tmpBtn.TabStop = this.buttonMemoryDirect1.TabStop;
 				tmpBtn.Enabled = this.buttonMemoryDirect1.Enabled;
 				tmpBtn.Size = this.buttonMemoryDirect1.Size;
@@ -481,8 +481,8 @@ namespace DialPad
 				tmpBtn.Top = this.buttonMemoryDirect1.Top;
 				tmpBtn.FlatStyle = this.buttonMemoryDirect1.FlatStyle;
 				this.panelMemoryDirect.Controls.Add(tmpBtn);
-				this._buttonMemoryDirect[line] = tmpBtn;
-				this._buttonMemoryDirect[line].Click += new System.EventHandler(this.buttonMemoryDirect_Click);
+				this._buttonMemoryDirect[page] = tmpBtn;
+				this._buttonMemoryDirect[page].Click += new System.EventHandler(this.buttonMemoryDirect_Click);
 
 				btnLeft += 34;
 			}
@@ -729,8 +729,8 @@ namespace DialPad
 					this._comm.WriteText("ATD" + this._parameterTP + ";\r");
 
 					// Keypad and send buttons are enabled only after the modem answered OK.
-					for (int line = 0; line <= 11; line++)
-						this._buttonNumber[line].Enabled = true;
+					for (int idx = 0; idx <= 11; idx++)
+						this._buttonNumber[idx].Enabled = true;
 					for (int line = 1; line <= 25; line++)
 						this._buttonSend[line].Enabled = true;
 				}
@@ -747,8 +747,8 @@ namespace DialPad
 				this._comm.WriteText("ATH\r");
 				this._comm.ClosePort();
 
-				for (int line = 0; line <= 11; line++)
-					this._buttonNumber[line].Enabled = false;
+				for (int idx = 0; idx <= 11; idx++)
+					this._buttonNumber[idx].Enabled = false;
 				for (int line = 1; line <= 25; line++)
 					this._buttonSend[line].Enabled = false;
 			}
@@ -885,8 +885,8 @@ namespace DialPad
 		private void textMemoryEdit_Leave(object sender, System.EventArgs e)
 		{
 			// Write to ini file
-			int line = this.comboMemory.SelectedIndex + 1;
-			string key = "Memory_" + line.ToString("000");
+			int page = this.comboMemory.SelectedIndex + 1;
+			string key = "Memory_" + page.ToString("000");
 			this._ini.WriteValue(this.Name, key, this.textMemoryEdit.Text);
 
 			// Setup for combo box of Memory
@@ -1009,8 +1009,8 @@ namespace DialPad
 		{
 			Button button = (Button)sender;
 			// Direct button text holds the 1-based page number, so page 5 selects combo index 4.
-			int memIdx = Int32.Parse(button.Text);
-			this.comboMemory.SelectedIndex = memIdx - 1;
+			int page = Int32.Parse(button.Text);
+			this.comboMemory.SelectedIndex = page - 1;
 			this.textDummy.Focus();
 		}
 
