@@ -585,13 +585,13 @@ namespace DialPad
                 _comm.WriteText("ATV1Q0\r");// Wait OK
                 // DoEvents can reset the cursor, so it is kept and put back to show the wait
                 // cursor during the sleep.
-                Cursor fc = Cursor.Current;
+                Cursor waitCursor = Cursor.Current;
                 Application.DoEvents();
-                Cursor.Current = fc;
+                Cursor.Current = waitCursor;
                 System.Threading.Thread.Sleep(1000);
-                string buf = _comm.ReadText();
+                string response = _comm.ReadText();
 
-                if ((buf != null) && (0 <= buf.IndexOf("OK")))
+                if ((response != null) && (0 <= response.IndexOf("OK")))
                     {
                     // ダイヤル
                     _comm.WriteText("ATD" + _parameterTP + ";\r");

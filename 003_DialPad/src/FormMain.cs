@@ -200,7 +200,7 @@ namespace DialPad
 		{
 			int i;
 			int dy, posy;
-			string sv;
+			string value;
 
 			string verKey = _ini.GetValue(this.Name, "LicenseKey", "");
 			if (verKey != AppValue.LicenseKey)
@@ -357,8 +357,8 @@ namespace DialPad
 				posx = posx + 34;
 			}
 
-			sv = _ini.GetValue(this.Name, "SignalType", "0");
-			if (sv == "0")
+			value = _ini.GetValue(this.Name, "SignalType", "0");
+			if (value == "0")
 			{
 				radioTone.Checked = true;
 			}
@@ -384,19 +384,19 @@ namespace DialPad
 
 			// A saved index that does not parse, or is out of range, leaves the defaults in place.
 			// The same applies to the indexes below.
-			sv = _ini.GetValue(this.Name, "PortIndex", "0");
+			value = _ini.GetValue(this.Name, "PortIndex", "0");
 			try
 			{
-				comboPort.SelectedIndex = int.Parse(sv);
+				comboPort.SelectedIndex = int.Parse(value);
 			}
 			catch (Exception)
 			{
 			}
 
-			sv = _ini.GetValue(this.Name, "ModeIndex", "0");
+			value = _ini.GetValue(this.Name, "ModeIndex", "0");
 			try
 			{
-				comboMode.SelectedIndex = int.Parse(sv);
+				comboMode.SelectedIndex = int.Parse(value);
 			}
 			catch (Exception)
 			{
@@ -406,19 +406,19 @@ namespace DialPad
 
 			// Setting the index raises comboMemory_SelectedIndexChanged, which already loads that
 			// page.
-			sv = _ini.GetValue(this.Name, "MemoryIndex", "0");
+			value = _ini.GetValue(this.Name, "MemoryIndex", "0");
 			try
 			{
-				comboMemory.SelectedIndex = int.Parse(sv);
+				comboMemory.SelectedIndex = int.Parse(value);
 			}
 			catch (Exception)
 			{
 			}
 
-			sv = _ini.GetValue(this.Name, "SplitPosition", "150");
+			value = _ini.GetValue(this.Name, "SplitPosition", "150");
 			try
 			{
-				splitterContents.SplitPosition = int.Parse(sv);
+				splitterContents.SplitPosition = int.Parse(value);
 			}
 			catch (Exception)
 			{
@@ -567,11 +567,11 @@ namespace DialPad
 				_comm.WriteText("ATV1Q0\r");
 
 				string retData;
-				Cursor cs = Cursor.Current;
+				Cursor waitCursor = Cursor.Current;
 				// DoEvents repaints the form before the one-second wait. It can reset the cursor,
 				// so the wait cursor is put back afterwards.
 				Application.DoEvents();
-				Cursor.Current = cs;
+				Cursor.Current = waitCursor;
 				// Gives the modem time to reply before the read buffer is taken.
 				Thread.Sleep(1000);
 				retData = _comm.ReadText();

@@ -370,10 +370,10 @@ namespace DialPad
 			this._buttonSendFont = this.buttonSend1.Font;
 
 			// Setup for panel contents
-			int txtHeight = this.labelContents1_1.Height + 1;
+			int rowHeight = this.labelContents1_1.Height + 1;
 			// Rows are one label height plus one pixel apart; with the 19 pixel template label the
 			// pitch is 20, so row 2 starts at 26 + 20 = 46.
-			int txtTop = this.labelContents1_1.Top + txtHeight;
+			int rowTop = this.labelContents1_1.Top + rowHeight;
 			for (int line = 2; line <= 25; line++) {
 				TextBox tmpTxt;
 				Label tmpLbl;
@@ -390,7 +390,7 @@ namespace DialPad
 				tmpTxt.Left = this.textContents1_1.Left;
 				// The text box sits 4 pixels and the send button 1 pixel below the row top,
 				// matching the template row (label 26, text 30, button 27).
-				tmpTxt.Top = txtTop + 4;
+				tmpTxt.Top = rowTop + 4;
 				tmpTxt.ImeMode = this.textContents1_1.ImeMode;
 				this.panelContents1.Controls.Add(tmpTxt);
 				this._textContents1[line] = tmpTxt;
@@ -403,7 +403,7 @@ namespace DialPad
 				tmpLbl.Anchor = this.labelContents1_1.Anchor;
 				tmpLbl.Size = this.labelContents1_1.Size;
 				tmpLbl.Left = this.labelContents1_1.Left;
-				tmpLbl.Top = txtTop;
+				tmpLbl.Top = rowTop;
 				this.panelContents1.Controls.Add(tmpLbl);
 
 				// 2, dial data, panel contents2 ------------
@@ -415,7 +415,7 @@ namespace DialPad
 				tmpTxt.BorderStyle = this.textContents2_1.BorderStyle;
 				tmpTxt.Size = this.textContents2_1.Size;
 				tmpTxt.Left = this.textContents2_1.Left;
-				tmpTxt.Top = txtTop + 4;
+				tmpTxt.Top = rowTop + 4;
 				tmpTxt.ImeMode = this.textContents2_1.ImeMode;
 				this.panelContents2.Controls.Add(tmpTxt);
 				this._textContents2[line] = tmpTxt;
@@ -428,7 +428,7 @@ namespace DialPad
 				tmpLbl.Anchor = this.labelContents2_1.Anchor;
 				tmpLbl.Size = this.labelContents2_1.Size;
 				tmpLbl.Left = this.labelContents2_1.Left;
-				tmpLbl.Top = txtTop;
+				tmpLbl.Top = rowTop;
 				this.panelContents2.Controls.Add(tmpLbl);
 				// Button (Send)
 				tmpBtn = new Button();
@@ -441,7 +441,7 @@ namespace DialPad
 				tmpBtn.Enabled = this.buttonSend1.Enabled;
 				tmpBtn.Size = this.buttonSend1.Size;
 				tmpBtn.Left = this.buttonSend1.Left;
-				tmpBtn.Top = txtTop + 1;
+				tmpBtn.Top = rowTop + 1;
 				tmpBtn.Cursor = this.buttonSend1.Cursor;
 				tmpBtn.FlatStyle = this.buttonSend1.FlatStyle;
 				this.panelContents2.Controls.Add(tmpBtn);
@@ -455,12 +455,12 @@ namespace DialPad
 				tmpLbl.Anchor = this.labelSend1.Anchor;
 				tmpLbl.Size = this.labelSend1.Size;
 				tmpLbl.Left = this.labelSend1.Left;
-				tmpLbl.Top = txtTop;
+				tmpLbl.Top = rowTop;
 				tmpLbl.Cursor = this.labelSend1.Cursor;
 				this.panelContents2.Controls.Add(tmpLbl);
 
 				// And others...
-				txtTop += txtHeight;
+				rowTop += rowHeight;
 			}
 
 			// Setup for panel memory direct
@@ -715,16 +715,16 @@ namespace DialPad
 				this._comm.WriteText("ATV1Q0\r");
 
 				// Wait
-				Cursor tmpCrs = Cursor.Current;
+				Cursor waitCursor = Cursor.Current;
 				// DoEvents lets the form repaint during the wait; the cursor is put back because
 				// message processing may reset it.
 				Application.DoEvents();
-				Cursor.Current = tmpCrs;
+				Cursor.Current = waitCursor;
 				System.Threading.Thread.Sleep(1000);
 
 				// Read string
-				string str = this._comm.ReadText();
-				if ((str != null) && (0 <= str.IndexOf("OK"))) {
+				string response = this._comm.ReadText();
+				if ((response != null) && (0 <= response.IndexOf("OK"))) {
 					// Response is OK
 					this._comm.WriteText("ATD" + this._parameterTP + ";\r");
 
