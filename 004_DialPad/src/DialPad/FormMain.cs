@@ -243,23 +243,23 @@ namespace DialPad
 		private string getDialText(string srcText)
 		{
 			// Set data to hash table.
-			if (SharedState.Items == null) {
-				// Built once and kept in SharedState.Items for all later calls; only the twelve
+			if (SharedState.DialTable == null) {
+				// Built once and kept in SharedState.DialTable for all later calls; only the twelve
 				// keypad characters are keys.
-				Hashtable tmp = new Hashtable(24, 0.5f);
-				tmp.Add("1", 0);
-				tmp.Add("2", 1);
-				tmp.Add("3", 2);
-				tmp.Add("4", 3);
-				tmp.Add("5", 4);
-				tmp.Add("6", 5);
-				tmp.Add("7", 6);
-				tmp.Add("8", 7);
-				tmp.Add("9", 8);
-				tmp.Add("0", 9);
-				tmp.Add("#", 10);
-				tmp.Add("*", 11);
-				SharedState.Items = tmp;
+				Hashtable table = new Hashtable(24, 0.5f);
+				table.Add("1", 0);
+				table.Add("2", 1);
+				table.Add("3", 2);
+				table.Add("4", 3);
+				table.Add("5", 4);
+				table.Add("6", 5);
+				table.Add("7", 6);
+				table.Add("8", 7);
+				table.Add("9", 8);
+				table.Add("0", 9);
+				table.Add("#", 10);
+				table.Add("*", 11);
+				SharedState.DialTable = table;
 			}
 
 			// For save string
@@ -270,7 +270,7 @@ namespace DialPad
 				chkChr = srcText.Substring(idx, 1);
 
 				// Setup save text buffer
-				object dialIdx = SharedState.Items[chkChr];
+				object dialIdx = SharedState.DialTable[chkChr];
 				// Any character outside the table is dropped, e.g. "03-1234 (home)" becomes
 				// "031234".
 				if (dialIdx == null)

@@ -8,6 +8,6 @@ namespace DialPad
 	public class SharedState
 	{
 		// Dial character table, null until getDialText fills it
-		public static Hashtable Items = null;
+		public static Hashtable DialTable = null;
 	}
 }
