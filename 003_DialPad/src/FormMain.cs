@@ -619,16 +619,16 @@ namespace DialPad
 		{
 			textDummy.Focus();
 
-			Button tmpButton = (Button)sender;
-			tmpButton.Update();
+			Button button = (Button)sender;
+			button.Update();
 
 			if (radioConnectOpen.Checked)
 			{
-				_comm.WriteText("ATD" + _parameterTP + tmpButton.Tag.ToString() + ";\r");
+				_comm.WriteText("ATD" + _parameterTP + button.Tag.ToString() + ";\r");
 			}
 
 			// The Tag holds the key's dial character, which is set in the designer.
-			appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + tmpButton.Tag.ToString());
+			appendLog(DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "  " + button.Tag.ToString());
 		}
 
 		private void comboPort_SelectedIndexChanged(object sender, EventArgs e)
@@ -724,9 +724,9 @@ namespace DialPad
 			_ini.WriteValue(this.Name, iniKeyName, textMemoryEdit.Text);
 			// Rebuilding the list resets the selection. Restoring it raises SelectedIndexChanged,
 			// which saves the current page and reloads the same one.
-			int tmpIdx = comboMemory.SelectedIndex;
+			int idx = comboMemory.SelectedIndex;
 			setupComboMemory();
-			comboMemory.SelectedIndex = tmpIdx;
+			comboMemory.SelectedIndex = idx;
 			textMemoryEdit.Visible = false;
 		}
 
@@ -742,7 +742,7 @@ namespace DialPad
 
 		private void textContents_Enter(object sender, EventArgs e)
 		{
-			Font tmpFont;
+			Font fnt;
 			for (int i = 1; i <= 25; i++)
 			{
 				// Highlights only the Send button on the same row as the text box that gained
@@ -750,44 +750,44 @@ namespace DialPad
 				if (sender == _textContents1[i] || sender == _textContents2[i])
 				{
 					_buttonSend[i].ForeColor = Color.Red;
-					tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
-					_buttonSend[i].Font = tmpFont;
+					fnt = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
+					_buttonSend[i].Font = fnt;
 				}
 			}
 		}
 
 		private void textContents_Leave(object sender, EventArgs e)
 		{
-			Font tmpFont;
+			Font fnt;
 			for (int i = 1; i <= 25; i++)
 			{
 				_buttonSend[i].ForeColor = SystemColors.ControlText;
 				if (_buttonSend[i].Font != _buttonSendFont)
 				{
-					tmpFont = _buttonSend[i].Font;
+					fnt = _buttonSend[i].Font;
 					_buttonSend[i].Font = _buttonSendFont;
-					tmpFont.Dispose();
+					fnt.Dispose();
 				}
 			}
 		}
 
 		private void buttonSend_Enter(object sender, EventArgs e)
 		{
-			Font tmpFont;
+			Font fnt;
 			for (int i = 1; i <= 25; i++)
 			{
 				if (sender == _buttonSend[i])
 				{
 					_buttonSend[i].ForeColor = Color.Red;
-					tmpFont = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
-					_buttonSend[i].Font = tmpFont;
+					fnt = new Font(_buttonSend[i].Font.Name, _buttonSend[i].Font.Size, FontStyle.Bold);
+					_buttonSend[i].Font = fnt;
 				}
 			}
 		}
 
 		private void buttonSend_Click(object sender, EventArgs e)
 		{
-			Button tmpButton = (Button)sender;
+			Button button = (Button)sender;
 			string sendText;
 			// If the sender is not found among the rows, row 1 is used.
 			int lineIndex = 1;
@@ -803,7 +803,7 @@ namespace DialPad
 			}
 			textDummy.Focus();
 
-			tmpButton.Update();
+			button.Update();
 			sendText = getDialText(_textContents2[lineIndex].Text);
 
 			if (radioConnectOpen.Checked)
@@ -818,8 +818,8 @@ namespace DialPad
 
 		private void buttonMemoryDirect_Click(object sender, EventArgs e)
 		{
-			Button tmpButton = (Button)sender;
-			int page = int.Parse(tmpButton.Text);
+			Button button = (Button)sender;
+			int page = int.Parse(button.Text);
 
 			comboMemory.SelectedIndex = page - 1;
 			textDummy.Focus();
@@ -827,15 +827,15 @@ namespace DialPad
 
 		private void textDummy_Leave(object sender, EventArgs e)
 		{
-			Font tmpFont;
+			Font fnt;
 			for (int i = 1; i <= 25; i++)
 			{
 				_buttonSend[i].ForeColor = SystemColors.ControlText;
 				if (_buttonSend[i].Font != _buttonSendFont)
 				{
-					tmpFont = _buttonSend[i].Font;
+					fnt = _buttonSend[i].Font;
 					_buttonSend[i].Font = _buttonSendFont;
-					tmpFont.Dispose();
+					fnt.Dispose();
 				}
 			}
 		}
