@@ -249,8 +249,8 @@ namespace DialPad
             _buttonSendFont = buttonSend1.Font;
 
             // textBoxの拡張。
-            int h = labelContents1_1.Height + 1;
-            int top = labelContents1_1.Top + h;
+            int rowHeight = labelContents1_1.Height + 1;
+            int top = labelContents1_1.Top + rowHeight;
             for (int i = 2; i <= 25; i++)
                 {
                 // Memo
@@ -329,7 +329,7 @@ namespace DialPad
                 label.Cursor = labelSend1.Cursor;
                 this.panelContents2.Controls.Add(label);
 
-                top = top + h;
+                top = top + rowHeight;
                 }
 
             // Buttons step 34 pixels from button 1 at left 11: button 2 lands at 45 and button 20

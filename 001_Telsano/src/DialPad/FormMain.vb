@@ -474,8 +474,8 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub menuToolContentsClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuToolContentsClear.Click
 
-        Dim str As String = "Do you permit clearing the text in the current page?    "
-        Dim result As DialogResult = MessageBox.Show(str, "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+        Dim message As String = "Do you permit clearing the text in the current page?    "
+        Dim result As DialogResult = MessageBox.Show(message, "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
         If (result = DialogResult.Yes) Then
             Dim loop1 As Integer
             For loop1 = 1 To 25
@@ -498,8 +498,8 @@ Public Class FormMain
     ' -------------------------------------------------------------------------
     Private Sub menuToolLogClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuToolLogClear.Click
 
-        Dim str As String = "Do you permit clearing the log?    "
-        Dim result As DialogResult = MessageBox.Show(str, "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+        Dim message As String = "Do you permit clearing the log?    "
+        Dim result As DialogResult = MessageBox.Show(message, "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
         If (result = DialogResult.Yes) Then
             File.Delete(_logPath)
             GC.Collect()
